@@ -104,4 +104,12 @@ Module 全域變數
     Public dr As SqlDataReader
     Public da As New SqlDataAdapter
     Public 登入判斷 As Boolean
+
+    Public Sub SQL_連線字串_正式()
+        ConString = Configuration.ConfigurationManager.ConnectionStrings("正式").ConnectionString
+    End Sub
+
+    Public Sub SQL_連線字串_測試()
+        ConString = Configuration.ConfigurationManager.ConnectionStrings("測試").ConnectionString
+    End Sub
 End Module
