@@ -23,7 +23,7 @@ Partial Class Form1
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
-        Me.電腦註冊_tb = New System.Windows.Forms.Button()
+        Me.電腦註冊_bt = New System.Windows.Forms.Button()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -35,15 +35,15 @@ Partial Class Form1
         Me.MAC碼_tb = New System.Windows.Forms.TextBox()
         Me.SuspendLayout()
         '
-        '電腦註冊_tb
+        '電腦註冊_bt
         '
-        Me.電腦註冊_tb.ForeColor = System.Drawing.Color.Red
-        Me.電腦註冊_tb.Location = New System.Drawing.Point(197, 125)
-        Me.電腦註冊_tb.Name = "電腦註冊_tb"
-        Me.電腦註冊_tb.Size = New System.Drawing.Size(183, 52)
-        Me.電腦註冊_tb.TabIndex = 31
-        Me.電腦註冊_tb.Text = "電腦註冊" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
-        Me.電腦註冊_tb.UseVisualStyleBackColor = True
+        Me.電腦註冊_bt.ForeColor = System.Drawing.Color.Red
+        Me.電腦註冊_bt.Location = New System.Drawing.Point(197, 125)
+        Me.電腦註冊_bt.Name = "電腦註冊_bt"
+        Me.電腦註冊_bt.Size = New System.Drawing.Size(183, 52)
+        Me.電腦註冊_bt.TabIndex = 31
+        Me.電腦註冊_bt.Text = "電腦註冊" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
+        Me.電腦註冊_bt.UseVisualStyleBackColor = True
         '
         'Label4
         '
@@ -132,7 +132,7 @@ Partial Class Form1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(389, 184)
-        Me.Controls.Add(Me.電腦註冊_tb)
+        Me.Controls.Add(Me.電腦註冊_bt)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label2)
@@ -153,7 +153,7 @@ Partial Class Form1
 
     End Sub
 
-    Friend WithEvents 電腦註冊_tb As Button
+    Friend WithEvents 電腦註冊_bt As Button
     Friend WithEvents Label4 As Label
     Friend WithEvents Label3 As Label
     Friend WithEvents Label2 As Label

@@ -48,7 +48,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles 電腦註冊_tb.Click
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles 電腦註冊_bt.Click
 
         ' conn is shared and must be closed before ConnectionString can be set.
         conn.Close()

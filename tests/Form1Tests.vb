@@ -53,7 +53,7 @@ Public Class Form1Tests
             ' A second click with the same disk is refused, whatever the MAC.
             For Each mac In {"AA:BB:CC:DD:EE:FF", "11:22:33:44:55:66"}
                 form.MAC碼_tb.Text = mac
-                Run(Sub(f) f.Close(), Sub() form.電腦註冊_tb.PerformClick())
+                Run(Sub(f) f.Close(), Sub() form.電腦註冊_bt.PerformClick())
                 Using c As New SqlConnection(ConString), read As New SqlCommand("SELECT MAC碼 FROM 系統綁定電腦資訊 WHERE 硬碟序列 = @DiskSerial", c)
                     read.Parameters.AddWithValue("@DiskSerial", "S3Z9NB0K123456")
                     c.Open()
