@@ -27,7 +27,7 @@ Public Class Form1
         ' keeps its old text.
         For Each local In managerObjcol
             If CBool(local("IPEnabled")) = True Then
-                MAC碼_tb.Text = (CStr(local("MACAddress")))
+                MAC碼_tb.Text = CStr(local("MACAddress"))
             End If
         Next
 
@@ -35,13 +35,9 @@ Public Class Form1
         Dim Ret As ManagementObjectCollection = Sen.Get()
         Dim Wmi As ManagementObject
         For Each Wmi In Ret
-            Dim Size As String = CStr(Wmi("size"))
-            Dim serialnumber As String = CStr(Wmi("serialnumber"))
-            Dim Model As String = CStr(Wmi("Model"))
-
-            硬碟ID_tb.Text = Size
-            硬碟序列_tb.Text = serialnumber
-            磁盘型態_tb.Text = Model
+            硬碟ID_tb.Text = CStr(Wmi("size"))
+            硬碟序列_tb.Text = CStr(Wmi("serialnumber"))
+            磁盘型態_tb.Text = CStr(Wmi("Model"))
             ' Only the first disk WMI returns is registered.
             Exit For
         Next
