@@ -1,9 +1,4 @@
-Imports System.Data.SqlClient
-Imports System.Drawing.Printing
-Imports System
 Imports System.Net
-Imports System.Net.Sockets
-Imports VB = Microsoft.VisualBasic
 Public Class 網段
     Dim HostName As String
     Dim IPAdress As IPAddress
